@@ -131,7 +131,7 @@ Public Class frmMain
         YourPassSCP = PWD
         YourHostSCP = IP
         DirectorioSCP = DirSCP
-        FolderDate = "ubntbackups\" & Date.Today.ToString("yyyyMMdd")
+        FolderDate = "\ubntbackups\" & Date.Today.ToString("yyyyMMdd")
         FileBackup = "\" & YourHostSCP & "-" & Date.Today.ToString("yyyyMMdd") & "-" & TimeOfDay.ToString("HHmmss") & ".unf"
 
         Control.CheckForIllegalCrossThreadCalls = False
