@@ -491,7 +491,7 @@ Public Class frmMain
             My.Computer.FileSystem.DeleteFile("config\language.ini")
             My.Computer.FileSystem.WriteAllText("config\language.ini", "spanish", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "spanish", True)
+            My.Computer.FileSystem.WriteAllText("config\language.ini", "spanish", False)
         End If
         EspañolToolStripMenuItem.Checked = True
         EnglishToolStripMenuItem.Checked = False
@@ -538,7 +538,7 @@ Public Class frmMain
             My.Computer.FileSystem.DeleteFile("config\language.ini")
             My.Computer.FileSystem.WriteAllText("config\language.ini", "2", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "2", True)
+            My.Computer.FileSystem.WriteAllText("config\language.ini", "2", False)
         End If
         EspañolToolStripMenuItem.Checked = False
         EnglishToolStripMenuItem.Checked = True
@@ -585,7 +585,7 @@ Public Class frmMain
             My.Computer.FileSystem.DeleteFile("config\language.ini")
             My.Computer.FileSystem.WriteAllText("config\language.ini", "portuguese", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "portuguese", True)
+            My.Computer.FileSystem.WriteAllText("config\language.ini", "portuguese", False)
         End If
         EspañolToolStripMenuItem.Checked = False
         EnglishToolStripMenuItem.Checked = False
@@ -633,7 +633,7 @@ Public Class frmMain
             My.Computer.FileSystem.DeleteFile("config\language.ini")
             My.Computer.FileSystem.WriteAllText("config\language.ini", "french", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "french", True)
+            My.Computer.FileSystem.WriteAllText("config\language.ini", "french", False)
         End If
         EspañolToolStripMenuItem.Checked = False
         EnglishToolStripMenuItem.Checked = False
@@ -681,7 +681,7 @@ Public Class frmMain
             My.Computer.FileSystem.DeleteFile("config\language.ini")
             My.Computer.FileSystem.WriteAllText("config\language.ini", "german", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "german", True)
+            My.Computer.FileSystem.WriteAllText("config\language.ini", "german", False)
         End If
         EspañolToolStripMenuItem.Checked = False
         EnglishToolStripMenuItem.Checked = False
@@ -729,7 +729,7 @@ Public Class frmMain
             My.Computer.FileSystem.DeleteFile("config\language.ini")
             My.Computer.FileSystem.WriteAllText("config\language.ini", "italian", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "italian", True)
+            My.Computer.FileSystem.WriteAllText("config\language.ini", "italian", False)
         End If
         EspañolToolStripMenuItem.Checked = False
         EnglishToolStripMenuItem.Checked = False
