@@ -28,7 +28,6 @@ Public MustInherit Class ProgramTest
             main.Dispose()
             ' Mono finalizes a NotifyIcon that has shown a balloon even after Dispose, and that crashes the runner at exit
             GC.SuppressFinalize(main.NotifyIcon1)
-            My.Forms.frmConfig.Dispose()
             Pump()
         End Try
     End Sub
