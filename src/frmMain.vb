@@ -134,7 +134,6 @@ Public Class frmMain
         FolderDate = "\ubntbackups\" & Date.Today.ToString("yyyyMMdd")
         FileBackup = "\" & YourHostSCP & "-" & Date.Today.ToString("yyyyMMdd") & "-" & TimeOfDay.ToString("HHmmss") & ".unf"
 
-        Control.CheckForIllegalCrossThreadCalls = False
         Try
             System.IO.Directory.CreateDirectory(DirectorioSCP & FolderDate)
             Dim sessionOptions As New SessionOptions
@@ -188,8 +187,8 @@ Public Class frmMain
             ProgressBar1.Maximum = Me.ip_end4.Text
 
             If Hilo.IsBusy <> True Then
-                ' Start the asynchronous operation.
-                Hilo.RunWorkerAsync()
+                ' Start the asynchronous operation, on the values it is to use.
+                Hilo.RunWorkerAsync(New String() {ip_ini1.Text, ip_ini2.Text, ip_ini3.Text, ip_ini4.Text, ip_end4.Text, txtUser.Text, txtPass.Text})
             End If
 
         Else
@@ -272,36 +271,41 @@ Public Class frmMain
     End Sub
 
     Private Sub Hilo_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles Hilo.ProgressChanged
-
+        ProgressBar1.Value = e.ProgressPercentage
+        If e.UserState IsNot Nothing Then Me.ListView1.Items.Add(e.UserState)
     End Sub
 
     Private Sub Hilo_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Hilo.DoWork
 
         Dim mydate As String
         Dim Success As System.Boolean
+        'ip_ini1, ip_ini2, ip_ini3, ip_ini4, ip_end4, txtUser, txtPass
+        Dim Campos() As String = e.Argument
 
-        For i As Integer = Me.ip_ini4.Text To Me.ip_end4.Text
+        For i As Integer = Campos(3) To Campos(4)
             If Hilo.CancellationPending Then
                 'Utilizamos la propiedad CancellationPending
                 'para saber si se ha hecho una peticion de cancelar.
                 e.Cancel = True
                 Exit For
             End If
-            ProgressBar1.Value = i
+            Hilo.ReportProgress(i)
 
             Dim hostIP As String
-            hostIP = ip_ini1.Text & "." & ip_ini2.Text & "." & ip_ini3.Text & "." & i
-            Success = UBNT_BACKUP(txtUser.Text, txtPass.Text, hostIP)
+            hostIP = Campos(0) & "." & Campos(1) & "." & Campos(2) & "." & i
+            Success = UBNT_BACKUP(Campos(5), Campos(6), hostIP)
 
             mydate = Date.Today.ToString("yyyyMMdd") & "\" & TimeOfDay.ToString("HHmmss")
             If Success = False Then
-                Dim List1 = Me.ListView1.Items.Add(hostIP)
+                Dim List1 As New ListViewItem(hostIP)
                 List1.SubItems.Add("Error SSH")
                 List1.SubItems.Add(mydate)
+                Hilo.ReportProgress(i, List1)
             Else
-                Dim List2 = Me.ListView1.Items.Add(hostIP)
+                Dim List2 As New ListViewItem(hostIP)
                 List2.SubItems.Add("Copiado")
                 List2.SubItems.Add(mydate)
+                Hilo.ReportProgress(i, List2)
             End If
         Next
 

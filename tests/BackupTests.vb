@@ -11,6 +11,10 @@ Public Class BackupTests
         WithProgram(
             Sub(main)
                 SetRange(main, "1", "3")
+                ' the list and the progress bar are changed on the window's own thread only
+                Dim fromWorker = False
+                AddHandler main.ListView1.Invalidated, Sub() fromWorker = fromWorker Or main.InvokeRequired
+                AddHandler main.ProgressBar1.ProgressBar.Invalidated, Sub() fromWorker = fromWorker Or main.InvokeRequired
                 main.Button1.PerformClick()
                 Assert.False(main.Button1.Enabled)
                 Assert.True(WaitFor(Function() main.Button1.Enabled))
@@ -18,6 +22,7 @@ Public Class BackupTests
                 Assert.Equal(Color.Red, main.ListView1.Items(2).BackColor)
                 Assert.NotEqual(Color.Red, main.ListView1.Items(0).BackColor)
                 Assert.Equal(3, main.ProgressBar1.Value)
+                Assert.False(fromWorker)
                 Assert.StartsWith("Terminado", main.NotifyIcon1.BalloonTipText)
                 Dim copies = Directory.GetFiles(Path.Combine(Backups, "ubntbackups", Date.Today.ToString("yyyyMMdd")))
                 Assert.Equal(2, copies.Length)
