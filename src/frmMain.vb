@@ -143,7 +143,7 @@ Public Class frmMain
                 .UserName = YourUserSCP
                 .Password = YourPassSCP
                 .PortNumber = Int(PortSSH)
-                .GiveUpSecurityAndAcceptAnySshHostKey = True
+                .SshHostKeyPolicy = SshHostKeyPolicy.AcceptNew
             End With
             Using session As New Session
                 session.Open(sessionOptions)

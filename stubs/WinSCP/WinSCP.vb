@@ -5,6 +5,13 @@ Public Enum Protocol
     Scp
 End Enum
 
+Public Enum SshHostKeyPolicy
+    ' Only host keys seen before are trusted
+    Check
+    ' A host's first key is trusted and kept; a key other than the kept one is refused
+    AcceptNew
+End Enum
+
 Public Enum TransferMode
     Binary
 End Enum
@@ -15,8 +22,7 @@ Public Class SessionOptions
     Public Property UserName As String
     Public Property Password As String
     Public Property PortNumber As Integer
-    ' Unknown host keys are accepted only when this is True
-    Public Property GiveUpSecurityAndAcceptAnySshHostKey As Boolean
+    Public Property SshHostKeyPolicy As SshHostKeyPolicy
 End Class
 
 Public Class TransferOptions
@@ -40,9 +46,23 @@ Public Class Session
 
     Public Sub Open(ByVal options As SessionOptions)
         client = New Renci.SshNet.ScpClient(options.HostName, options.PortNumber, options.UserName, options.Password, Renci.SshNet.RemotePathTransformation.ShellQuote)
-        AddHandler client.HostKeyReceived, Sub(sender, e) e.CanTrust = options.GiveUpSecurityAndAcceptAnySshHostKey
+        AddHandler client.HostKeyReceived, Sub(sender, e) e.CanTrust = Trusted(options, e.HostKeyName & " " & e.FingerPrintSHA256)
         client.Connect()
     End Sub
+
+    ' Host keys seen so far, a line "host:port key" each
+    Private Shared ReadOnly KnownHosts As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "WinSCP", "known_hosts")
+
+    Private Shared Function Trusted(ByVal options As SessionOptions, ByVal key As String) As Boolean
+        Dim host = options.HostName & ":" & options.PortNumber & " "
+        Dim known = If(IO.File.Exists(KnownHosts), IO.File.ReadAllLines(KnownHosts), New String() {})
+        Dim kept = Array.Find(known, Function(line) line.StartsWith(host))
+        If kept IsNot Nothing Then Return kept = host & key
+        If options.SshHostKeyPolicy <> SshHostKeyPolicy.AcceptNew Then Return False
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(KnownHosts))
+        IO.File.AppendAllLines(KnownHosts, {host & key})
+        Return True
+    End Function
 
     ' SCP copies a file whatever the transfer mode; remove is not done by this replacement
     ' (the program always passes False).
