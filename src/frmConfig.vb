@@ -6,12 +6,12 @@ Public Class frmConfig
     End Sub
 
     Private Sub GuardarPuerto(ByVal e As Object, ByVal o As System.EventArgs) Handles Button1.Click
-        My.Computer.FileSystem.WriteAllText("config\sshport.ini", TextBox1.Text, False)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\sshport.ini", TextBox1.Text, False)
         frmMain.PortSSH = TextBox1.Text
     End Sub
 
     Private Sub GuardarCarpeta(ByVal e As Object, ByVal o As System.EventArgs) Handles Button2.Click
-        My.Computer.FileSystem.WriteAllText("config\scp_path.ini", TextBox2.Text, False)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\scp_path.ini", TextBox2.Text, False)
         frmMain.DirSCP = TextBox2.Text
     End Sub
 End Class

@@ -40,13 +40,13 @@ Public Class frmMain
             End If
 
         Else
-            If My.Computer.FileSystem.FileExists("config\language.ini") = True Then
-                My.Computer.FileSystem.DeleteFile("config\language.ini")
-                My.Computer.FileSystem.WriteAllText("config\language.ini", "spanish", True)
+            If My.Computer.FileSystem.FileExists(DirFileLeng) = True Then
+                My.Computer.FileSystem.DeleteFile(DirFileLeng)
+                My.Computer.FileSystem.WriteAllText(DirFileLeng, "spanish", True)
                 EspañolToolStripMenuItem.PerformClick()
                 EspañolToolStripMenuItem.Checked = True
             Else
-                My.Computer.FileSystem.WriteAllText("config\language.ini", "spanish", True)
+                My.Computer.FileSystem.WriteAllText(DirFileLeng, "spanish", True)
                 EspañolToolStripMenuItem.PerformClick()
                 EspañolToolStripMenuItem.Checked = True
             End If
@@ -59,14 +59,14 @@ Public Class frmMain
             frmConfig.TextBox1.Text = objPort
             PortSSH = objPort
         Else
-            If My.Computer.FileSystem.FileExists("config\sshport.ini") = True Then
-                My.Computer.FileSystem.DeleteFile("config\sshport.ini")
-                My.Computer.FileSystem.WriteAllText("config\sshport.ini", "22", True)
+            If My.Computer.FileSystem.FileExists(DirFilePort) = True Then
+                My.Computer.FileSystem.DeleteFile(DirFilePort)
+                My.Computer.FileSystem.WriteAllText(DirFilePort, "22", True)
                 PortSSH = "22"
                 EspañolToolStripMenuItem.PerformClick()
                 EspañolToolStripMenuItem.Checked = True
             Else
-                My.Computer.FileSystem.WriteAllText("config\sshport.ini", "22", True)
+                My.Computer.FileSystem.WriteAllText(DirFilePort, "22", True)
                 PortSSH = "22"
                 EspañolToolStripMenuItem.PerformClick()
                 EspañolToolStripMenuItem.Checked = True
@@ -81,13 +81,13 @@ Public Class frmMain
             DirSCP = objDirSCP
 
         Else
-            If My.Computer.FileSystem.FileExists("config\scp_path.ini") = True Then
-                My.Computer.FileSystem.DeleteFile("config\scp_path.ini")
-                My.Computer.FileSystem.WriteAllText("config\scp_path.ini", Application.StartupPath, True)
+            If My.Computer.FileSystem.FileExists(DirFileSCP) = True Then
+                My.Computer.FileSystem.DeleteFile(DirFileSCP)
+                My.Computer.FileSystem.WriteAllText(DirFileSCP, Application.StartupPath, True)
                 DirSCP = Application.StartupPath
                 frmConfig.TextBox2.Text = DirSCP
             Else
-                My.Computer.FileSystem.WriteAllText("config\scp_path.ini", Application.StartupPath, True)
+                My.Computer.FileSystem.WriteAllText(DirFileSCP, Application.StartupPath, True)
                 DirSCP = Application.StartupPath
                 frmConfig.TextBox2.Text = DirSCP
             End If
@@ -491,11 +491,11 @@ Public Class frmMain
     Private Sub MenuEspañol(ByVal e As Object, ByVal o As System.EventArgs) Handles EspañolToolStripMenuItem.Click
         'Instrucciones a Ejecutar
         'Guardo lenguaje selecionado
-        If My.Computer.FileSystem.FileExists("config\language.ini") = True Then
-            My.Computer.FileSystem.DeleteFile("config\language.ini")
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "spanish", True)
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
+            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\config\language.ini")
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "spanish", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "spanish", False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "spanish", False)
         End If
         EspañolToolStripMenuItem.Checked = True
         EnglishToolStripMenuItem.Checked = False
@@ -538,11 +538,11 @@ Public Class frmMain
 
     Private Sub MenuEnglish(ByVal e As Object, ByVal o As System.EventArgs) Handles EnglishToolStripMenuItem.Click
         'Instrucciones a Ejecutar
-        If My.Computer.FileSystem.FileExists("config\language.ini") = True Then
-            My.Computer.FileSystem.DeleteFile("config\language.ini")
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "2", True)
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
+            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\config\language.ini")
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "2", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "2", False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "2", False)
         End If
         EspañolToolStripMenuItem.Checked = False
         EnglishToolStripMenuItem.Checked = True
@@ -585,11 +585,11 @@ Public Class frmMain
 
     Private Sub MenuPortuguese(ByVal e As Object, ByVal o As System.EventArgs) Handles PortuguêsToolStripMenuItem.Click
         'Instrucciones a Ejecutar
-        If My.Computer.FileSystem.FileExists("config\language.ini") = True Then
-            My.Computer.FileSystem.DeleteFile("config\language.ini")
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "portuguese", True)
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
+            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\config\language.ini")
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "portuguese", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "portuguese", False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "portuguese", False)
         End If
         EspañolToolStripMenuItem.Checked = False
         EnglishToolStripMenuItem.Checked = False
@@ -633,11 +633,11 @@ Public Class frmMain
     Private Sub MenuFrench(ByVal e As Object, ByVal o As System.EventArgs) Handles FrançaisToolStripMenuItem.Click
 
         'Instrucciones a Ejecutar
-        If My.Computer.FileSystem.FileExists("config\language.ini") = True Then
-            My.Computer.FileSystem.DeleteFile("config\language.ini")
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "french", True)
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
+            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\config\language.ini")
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "french", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "french", False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "french", False)
         End If
         EspañolToolStripMenuItem.Checked = False
         EnglishToolStripMenuItem.Checked = False
@@ -681,11 +681,11 @@ Public Class frmMain
     Private Sub MenuIGerman(ByVal e As Object, ByVal o As System.EventArgs) Handles DeutschToolStripMenuItem.Click
 
         'Instrucciones a Ejecutar
-        If My.Computer.FileSystem.FileExists("config\language.ini") = True Then
-            My.Computer.FileSystem.DeleteFile("config\language.ini")
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "german", True)
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
+            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\config\language.ini")
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "german", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "german", False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "german", False)
         End If
         EspañolToolStripMenuItem.Checked = False
         EnglishToolStripMenuItem.Checked = False
@@ -729,11 +729,11 @@ Public Class frmMain
     Private Sub MenuItaly(ByVal e As Object, ByVal o As System.EventArgs) Handles ItalianoToolStripMenuItem.Click
 
         'Instrucciones a Ejecutar
-        If My.Computer.FileSystem.FileExists("config\language.ini") = True Then
-            My.Computer.FileSystem.DeleteFile("config\language.ini")
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "italian", True)
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
+            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\config\language.ini")
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "italian", True)
         Else
-            My.Computer.FileSystem.WriteAllText("config\language.ini", "italian", False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config\language.ini", "italian", False)
         End If
         EspañolToolStripMenuItem.Checked = False
         EnglishToolStripMenuItem.Checked = False
