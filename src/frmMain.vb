@@ -5,7 +5,7 @@ Imports System.Net.NetworkInformation
 
 Public Class frmMain
     Public sig, mode, host, concha, PortSSH, DirSCP As String
-    Private Sub frmMain_Load(ByVal e As Object, ByVal o As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'VARIABLES & SETTINGS
         Me.Text = "Ubiquiti-Backup v" & Application.ProductVersion
 
@@ -118,7 +118,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub CloseMe(ByVal e As Object, ByVal o As System.EventArgs)
+    Private Sub CloseMe(ByVal sender As Object, ByVal e As System.EventArgs)
         'Closing Application
         Me.Close()
     End Sub
@@ -163,7 +163,7 @@ Public Class frmMain
 
     End Function
 
-    Private Sub GO(ByVal e As Object, ByVal o As System.EventArgs) Handles Button1.Click
+    Private Sub GO(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         host = ip_ini1.Text & "." & ip_ini2.Text & "." & ip_ini3.Text & "." & ip_ini4.Text
         If ip_ini4.TextLength > 0 And ip_end4.TextLength > 0 And txtUser.TextLength > 0 And txtPass.TextLength > 0 Then
             Button1.Enabled = False
@@ -320,24 +320,24 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub fabrirCarpetaWeb(ByVal e As Object, ByVal o As System.EventArgs) Handles CarpetaHTMLToolStripMenuItem.Click
+    Private Sub fabrirCarpetaWeb(ByVal sender As Object, ByVal e As System.EventArgs) Handles CarpetaHTMLToolStripMenuItem.Click
         Dim url = DirSCP
         Process.Start("explorer.exe", url)
     End Sub
 
-    Private Sub configmenu(ByVal e As Object, ByVal o As System.EventArgs) Handles ConfiguraciónToolStripMenuItem.Click
+    Private Sub configmenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfiguraciónToolStripMenuItem.Click
         frmConfig.Show()
     End Sub
 
-    Private Sub about(ByVal e As Object, ByVal o As System.EventArgs) Handles AcercaDeToolStripMenuItem.Click
+    Private Sub about(ByVal sender As Object, ByVal e As System.EventArgs) Handles AcercaDeToolStripMenuItem.Click
         frmAbout.Show()
     End Sub
 
-    Private Sub salir(ByVal e As Object, ByVal o As System.EventArgs) Handles SalirToolStripMenuItem.Click
+    Private Sub salir(ByVal sender As Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click
         Form.ActiveForm.Close()
     End Sub
 
-    Private Sub VerClaveCheck(ByVal e As Object, ByVal o As System.EventArgs) Handles ContraseñaToolStripMenuItem.Click
+    Private Sub VerClaveCheck(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContraseñaToolStripMenuItem.Click
         If txtPass.UseSystemPasswordChar = True Then
             txtPass.UseSystemPasswordChar = False
             ContraseñaToolStripMenuItem.Checked = True
@@ -347,16 +347,16 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub ReportInBug(ByVal e As Object, ByVal o As System.EventArgs) Handles ReportarBugToolStripMenuItem.Click
+    Private Sub ReportInBug(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportarBugToolStripMenuItem.Click
         Process.Start("https://repo.example/Ubiquiti-Backup/issues")
     End Sub
 
-    Private Sub ExisteUpdate(ByVal e As Object, ByVal o As System.EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
+    Private Sub ExisteUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
         Process.Start("https://repo.example/Ubiquiti-Backup/releases/tag/v1.3.0.0")
         Form.ActiveForm.Close()
     End Sub
 
-    Private Sub GrillaCheck(ByVal e As Object, ByVal o As System.EventArgs) Handles GrillaToolStripMenuItem.Click
+    Private Sub GrillaCheck(ByVal sender As Object, ByVal e As System.EventArgs) Handles GrillaToolStripMenuItem.Click
         If GrillaToolStripMenuItem.Checked = True Then
             ListView1.GridLines = False
             GrillaToolStripMenuItem.Checked = False
@@ -366,14 +366,14 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub OpenWeb(ByVal e As Object, ByVal o As System.EventArgs) Handles WebToolStripMenuItem.Click
+    Private Sub OpenWeb(ByVal sender As Object, ByVal e As System.EventArgs) Handles WebToolStripMenuItem.Click
         Dim i As Integer
         For i = Me.ListView1.SelectedItems.Count - 1 To 0 Step -1
             Process.Start("http://" & Me.ListView1.SelectedItems(i).Text & "")
         Next
     End Sub
 
-    Private Sub OpenCMDT(ByVal e As Object, ByVal o As System.EventArgs) Handles TracertToolStripMenuItem.Click
+    Private Sub OpenCMDT(ByVal sender As Object, ByVal e As System.EventArgs) Handles TracertToolStripMenuItem.Click
         Dim i As Integer
         For i = Me.ListView1.SelectedItems.Count - 1 To 0 Step -1
             Dim address As System.Net.IPAddress = Nothing
@@ -383,7 +383,7 @@ Public Class frmMain
         Next
     End Sub
 
-    Private Sub OpenCMD(ByVal e As Object, ByVal o As System.EventArgs) Handles PingToolStripMenuItem.Click
+    Private Sub OpenCMD(ByVal sender As Object, ByVal e As System.EventArgs) Handles PingToolStripMenuItem.Click
         Dim i As Integer
         For i = Me.ListView1.SelectedItems.Count - 1 To 0 Step -1
             Dim address As System.Net.IPAddress = Nothing
@@ -393,102 +393,102 @@ Public Class frmMain
         Next
     End Sub
 
-    Private Sub EliminarItems(ByVal e As Object, ByVal o As System.EventArgs) Handles EliminarToolStripMenuItem.Click
+    Private Sub EliminarItems(ByVal sender As Object, ByVal e As System.EventArgs) Handles EliminarToolStripMenuItem.Click
         Dim i As Integer
         For i = Me.ListView1.SelectedItems.Count - 1 To 0 Step -1
             Me.ListView1.SelectedItems(i).Remove()
         Next
     End Sub
 
-    Private Sub LimpiarItems(ByVal e As Object, ByVal o As System.EventArgs) Handles LimpiarToolStripMenuItem.Click
+    Private Sub LimpiarItems(ByVal sender As Object, ByVal e As System.EventArgs) Handles LimpiarToolStripMenuItem.Click
         Me.ListView1.Items.Clear()
     End Sub
 
-    Private Sub cloneip1(ByVal e As Object, ByVal o As System.EventArgs) Handles ip_ini1.TextChanged
+    Private Sub cloneip1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ip_ini1.TextChanged
         ip_end1.Text = ip_ini1.Text
     End Sub
-    Private Sub cloneip2(ByVal e As Object, ByVal o As System.EventArgs) Handles ip_ini2.TextChanged
+    Private Sub cloneip2(ByVal sender As Object, ByVal e As System.EventArgs) Handles ip_ini2.TextChanged
         ip_end2.Text = ip_ini2.Text
     End Sub
-    Private Sub cloneip3(ByVal e As Object, ByVal o As System.EventArgs) Handles ip_ini3.TextChanged
+    Private Sub cloneip3(ByVal sender As Object, ByVal e As System.EventArgs) Handles ip_ini3.TextChanged
         ip_end3.Text = ip_ini3.Text
     End Sub
 
-    Private Sub cloneip5(ByVal e As Object, ByVal o As System.EventArgs) Handles ip_end1.TextChanged
+    Private Sub cloneip5(ByVal sender As Object, ByVal e As System.EventArgs) Handles ip_end1.TextChanged
         ip_ini1.Text = ip_end1.Text
     End Sub
-    Private Sub cloneip6(ByVal e As Object, ByVal o As System.EventArgs) Handles ip_end2.TextChanged
+    Private Sub cloneip6(ByVal sender As Object, ByVal e As System.EventArgs) Handles ip_end2.TextChanged
         ip_ini2.Text = ip_end2.Text
     End Sub
-    Private Sub cloneip7(ByVal e As Object, ByVal o As System.EventArgs) Handles ip_end3.TextChanged
+    Private Sub cloneip7(ByVal sender As Object, ByVal e As System.EventArgs) Handles ip_end3.TextChanged
         ip_ini3.Text = ip_end3.Text
     End Sub
 
-    Private Sub NumeroSolo(ByVal e As Object, ByVal o As System.Windows.Forms.KeyPressEventArgs) Handles ip_ini1.KeyPress
-        If (Asc(o.KeyChar) <> 8) Then
-            If (Asc(o.KeyChar) < 48 Or Asc(o.KeyChar) > 57) Then
-                o.Handled = True
+    Private Sub NumeroSolo(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ip_ini1.KeyPress
+        If (Asc(e.KeyChar) <> 8) Then
+            If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+                e.Handled = True
             End If
         End If
     End Sub
 
-    Private Sub NumeroSolo02(ByVal e As Object, ByVal o As System.Windows.Forms.KeyPressEventArgs) Handles ip_ini2.KeyPress
-        If (Asc(o.KeyChar) <> 8) Then
-            If (Asc(o.KeyChar) < 48 Or Asc(o.KeyChar) > 57) Then
-                o.Handled = True
+    Private Sub NumeroSolo02(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ip_ini2.KeyPress
+        If (Asc(e.KeyChar) <> 8) Then
+            If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+                e.Handled = True
             End If
         End If
     End Sub
 
-    Private Sub NumeroSolo03(ByVal e As Object, ByVal o As System.Windows.Forms.KeyPressEventArgs) Handles ip_ini3.KeyPress
-        If (Asc(o.KeyChar) <> 8) Then
-            If (Asc(o.KeyChar) < 48 Or Asc(o.KeyChar) > 57) Then
-                o.Handled = True
+    Private Sub NumeroSolo03(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ip_ini3.KeyPress
+        If (Asc(e.KeyChar) <> 8) Then
+            If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+                e.Handled = True
             End If
         End If
     End Sub
 
-    Private Sub NumeroSolo04(ByVal e As Object, ByVal o As System.Windows.Forms.KeyPressEventArgs) Handles ip_ini4.KeyPress
-        If (Asc(o.KeyChar) <> 8) Then
-            If (Asc(o.KeyChar) < 48 Or Asc(o.KeyChar) > 57) Then
-                o.Handled = True
+    Private Sub NumeroSolo04(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ip_ini4.KeyPress
+        If (Asc(e.KeyChar) <> 8) Then
+            If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+                e.Handled = True
             End If
         End If
     End Sub
 
-    Private Sub NumeroSolo05(ByVal e As Object, ByVal o As System.Windows.Forms.KeyPressEventArgs) Handles ip_end1.KeyPress
-        If (Asc(o.KeyChar) <> 8) Then
-            If (Asc(o.KeyChar) < 48 Or Asc(o.KeyChar) > 57) Then
-                o.Handled = True
+    Private Sub NumeroSolo05(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ip_end1.KeyPress
+        If (Asc(e.KeyChar) <> 8) Then
+            If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+                e.Handled = True
             End If
         End If
     End Sub
 
-    Private Sub NumeroSolo06(ByVal e As Object, ByVal o As System.Windows.Forms.KeyPressEventArgs) Handles ip_end2.KeyPress
-        If (Asc(o.KeyChar) <> 8) Then
-            If (Asc(o.KeyChar) < 48 Or Asc(o.KeyChar) > 57) Then
-                o.Handled = True
+    Private Sub NumeroSolo06(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ip_end2.KeyPress
+        If (Asc(e.KeyChar) <> 8) Then
+            If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+                e.Handled = True
             End If
         End If
     End Sub
 
-    Private Sub NumeroSolo07(ByVal e As Object, ByVal o As System.Windows.Forms.KeyPressEventArgs) Handles ip_end3.KeyPress
-        If (Asc(o.KeyChar) <> 8) Then
-            If (Asc(o.KeyChar) < 48 Or Asc(o.KeyChar) > 57) Then
-                o.Handled = True
+    Private Sub NumeroSolo07(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ip_end3.KeyPress
+        If (Asc(e.KeyChar) <> 8) Then
+            If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+                e.Handled = True
             End If
         End If
     End Sub
 
-    Private Sub NumeroSolo08(ByVal e As Object, ByVal o As System.Windows.Forms.KeyPressEventArgs) Handles ip_end4.KeyPress
-        If (Asc(o.KeyChar) <> 8) Then
-            If (Asc(o.KeyChar) < 48 Or Asc(o.KeyChar) > 57) Then
-                o.Handled = True
+    Private Sub NumeroSolo08(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ip_end4.KeyPress
+        If (Asc(e.KeyChar) <> 8) Then
+            If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+                e.Handled = True
             End If
         End If
     End Sub
 
-    Private Sub MenuEspañol(ByVal e As Object, ByVal o As System.EventArgs) Handles EspañolToolStripMenuItem.Click
+    Private Sub MenuEspañol(ByVal sender As Object, ByVal e As System.EventArgs) Handles EspañolToolStripMenuItem.Click
         'Instrucciones a Ejecutar
         'Guardo lenguaje selecionado
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
@@ -536,7 +536,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub MenuEnglish(ByVal e As Object, ByVal o As System.EventArgs) Handles EnglishToolStripMenuItem.Click
+    Private Sub MenuEnglish(ByVal sender As Object, ByVal e As System.EventArgs) Handles EnglishToolStripMenuItem.Click
         'Instrucciones a Ejecutar
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
             My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\config\language.ini")
@@ -583,7 +583,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub MenuPortuguese(ByVal e As Object, ByVal o As System.EventArgs) Handles PortuguêsToolStripMenuItem.Click
+    Private Sub MenuPortuguese(ByVal sender As Object, ByVal e As System.EventArgs) Handles PortuguêsToolStripMenuItem.Click
         'Instrucciones a Ejecutar
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
             My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\config\language.ini")
@@ -630,7 +630,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub MenuFrench(ByVal e As Object, ByVal o As System.EventArgs) Handles FrançaisToolStripMenuItem.Click
+    Private Sub MenuFrench(ByVal sender As Object, ByVal e As System.EventArgs) Handles FrançaisToolStripMenuItem.Click
 
         'Instrucciones a Ejecutar
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
@@ -678,7 +678,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub MenuIGerman(ByVal e As Object, ByVal o As System.EventArgs) Handles DeutschToolStripMenuItem.Click
+    Private Sub MenuGerman(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeutschToolStripMenuItem.Click
 
         'Instrucciones a Ejecutar
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
@@ -726,7 +726,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub MenuItaly(ByVal e As Object, ByVal o As System.EventArgs) Handles ItalianoToolStripMenuItem.Click
+    Private Sub MenuItaly(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItalianoToolStripMenuItem.Click
 
         'Instrucciones a Ejecutar
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\config\language.ini") = True Then
@@ -774,7 +774,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub frmMain_Resize(ByVal e As Object, ByVal o As System.EventArgs) Handles Me.Resize
+    Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Al minimizar, oculta el formulario de la barra de tareas.
         If Me.WindowState = FormWindowState.Minimized Then
             NotifyIcon1.Visible = True
@@ -786,7 +786,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub NotifyIcon1_DoubleClick(ByVal e As Object, ByVal o As System.EventArgs) Handles NotifyIcon1.DoubleClick
+    Private Sub NotifyIcon1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotifyIcon1.DoubleClick
         ' This sub un-minimizes or shows the form.
         Me.ShowInTaskbar = True
         Me.WindowState = FormWindowState.Normal
