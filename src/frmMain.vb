@@ -321,8 +321,7 @@ Public Class frmMain
     End Sub
 
     Private Sub fabrirCarpetaWeb(ByVal sender As Object, ByVal e As System.EventArgs) Handles CarpetaHTMLToolStripMenuItem.Click
-        Dim url = DirSCP
-        Process.Start("explorer.exe", url)
+        Process.Start("explorer.exe", DirSCP)
     End Sub
 
     Private Sub configmenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfiguraciónToolStripMenuItem.Click
@@ -369,7 +368,7 @@ Public Class frmMain
     Private Sub OpenWeb(ByVal sender As Object, ByVal e As System.EventArgs) Handles WebToolStripMenuItem.Click
         Dim i As Integer
         For i = Me.ListView1.SelectedItems.Count - 1 To 0 Step -1
-            Process.Start("http://" & Me.ListView1.SelectedItems(i).Text & "")
+            Process.Start("http://" & Me.ListView1.SelectedItems(i).Text)
         Next
     End Sub
 
